@@ -147,6 +147,15 @@ Partial Class frmMain
         Me.tbrToolBar.Location = New System.Drawing.Point(0, 0)
         Me.tbrToolBar.Name = "tbrToolBar"
         Me.tbrToolBar.OcxState = CType(resources.GetObject("tbrToolBar.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.tbrToolBar.Buttons.Add(, , "New")
+        Me.tbrToolBar.Buttons.Add(, , "Open")
+        Me.tbrToolBar.Buttons.Add(, , "Save")
+        Me.tbrToolBar.Buttons.Add(, , , mscomctl.ButtonStyleConstants.tbrSeparator)
+        Me.tbrToolBar.Buttons.Add(, , "Print")
+        Me.tbrToolBar.Buttons.Add(, , , mscomctl.ButtonStyleConstants.tbrSeparator)
+        Me.tbrToolBar.Buttons.Add(, , "Publish")
+        Me.tbrToolBar.Buttons.Add(, , , mscomctl.ButtonStyleConstants.tbrSeparator)
+        Me.tbrToolBar.Buttons.Add(, , "About")
         Me.tbrToolBar.Size = New System.Drawing.Size(742, 38)
         Me.tbrToolBar.TabIndex = 0
         '
@@ -337,6 +346,8 @@ Partial Class frmMain
         Me.lvwVariables.Location = New System.Drawing.Point(8, 22)
         Me.lvwVariables.Name = "lvwVariables"
         Me.lvwVariables.OcxState = CType(resources.GetObject("lvwVariables.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.lvwVariables.ColumnHeaders.Add(, , "Name", 100)
+        Me.lvwVariables.ColumnHeaders.Add(, , "Type", 90)
         Me.lvwVariables.Size = New System.Drawing.Size(202, 258)
         Me.lvwVariables.TabIndex = 0
         '
@@ -471,6 +482,7 @@ Partial Class frmMain
         Me.lvwRule.Location = New System.Drawing.Point(8, 22)
         Me.lvwRule.Name = "lvwRule"
         Me.lvwRule.OcxState = CType(resources.GetObject("lvwRule.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.lvwRule.ColumnHeaders.Add(, , "Rule", 80)
         Me.lvwRule.Size = New System.Drawing.Size(92, 370)
         Me.lvwRule.TabIndex = 9
         '

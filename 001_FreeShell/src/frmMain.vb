@@ -258,6 +258,17 @@ Friend Class frmMain
         mnuFilePrint_Click(eventSender, eventArgs)
     End Sub
 
+    Public Sub mnuFilePrint_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles mnuFilePrint.Click
+        ' The rules are drawn by PrintRules on the printer chosen in the print dialog.
+        Dim document As New System.Drawing.Printing.PrintDocument
+        AddHandler document.PrintPage, AddressOf PrintRules
+        Dim dialog As New PrintDialog
+        dialog.Document = document
+        If dialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            document.Print()
+        End If
+    End Sub
+
     ''' <summary>
     ''' Everything is drawn on a single page. Each rule takes four 20-unit lines: blank, number, IF
     ''' and THEN. With the title at y = 50, rule 1 occupies y = 70 to 130.

@@ -22,7 +22,8 @@ Module mdlFSmodule
         frmAbout.DefInstance.Hide()
         frmAddVariable.DefInstance.Hide()
         frmRuleCreator.DefInstance.Hide()
-		
+
+        Application.Run(mainForm1)
 	End Sub
 	
 	Function ResetEnvironment()
