@@ -217,6 +217,9 @@ Friend Class frmAddVariable
     Private Sub frmAddVariable_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
         ' VisibleChanged fires on hide as well as show, so add mode also resets the fields when
         ' the dialog closes.
+        ' Under Mono a dialog that ends by hiding leaves the main window disabled (it is enabled
+        ' again only when a dialog closes), so hiding enables it.
+        If Not Visible Then frmMain.DefInstance.Enabled = True
         If DefInstance.Text = "Add Variable" Then
             ' Set the controls
             cboType.SelectedIndex = 0

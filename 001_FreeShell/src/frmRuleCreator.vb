@@ -324,6 +324,9 @@ nextj:
 	''' rebuilt from the variables in frmMain.
 	''' </summary>
 	Private Sub form_show(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
+		' Under Mono a dialog that ends by hiding leaves the main window disabled (it is enabled
+		' again only when a dialog closes), so hiding enables it.
+		If Not Visible Then frmMain.DefInstance.Enabled = True
 		'this is just a kluge to update the rule form every time it is shown
 		cbIfVariable_SelectedIndexChanged(sender, e)
 		cbThenVariable_SelectedIndexChanged(sender, e)
@@ -398,9 +401,9 @@ nextj:
 				cbIfCondition.SelectedIndex = 0
 				cbIfValue.Visible = False
 				vTemp = (frmMain.DefInstance.lvwVariables.ListItems.Item(Me.cbIfVariable.SelectedIndex + 1).SubItems(2))
-				' " DEFAULT", with its leading space, means no range was given. Otherwise the text
-				' is split on spaces, and tokens 1 and 3 are the low and high bounds.
-				If vTemp = " DEFAULT" Then
+				' "N Default" means no range was given. Otherwise the text is split on spaces, and
+				' tokens 1 and 3 are the low and high bounds.
+				If vTemp = "N Default" Then
 					lblIfNumeric.Text = "Enter a numeric value between -1000 and 1000."
 					shoIfRangeLow = -1000
 					shoIfRangeHigh = 1000
@@ -484,7 +487,7 @@ nextj:
 				shoThenVariableType = 2
 				fraThenNumeric.Visible = True
 				vTemp = frmMain.DefInstance.lvwVariables.ListItems.Item(Me.cbThenVariable.SelectedIndex + 1).SubItems(2)
-				If vTemp = " DEFAULT" Then
+				If vTemp = "N Default" Then
 					lblThenNumeric.Text = "Enter a numeric value between -1000 and 1000."
 					shoThenRangeLow = -1000
 					shoThenRangeHigh = 1000
