@@ -597,9 +597,9 @@ doesNotExist:
                 strTemp = "gVarArray[" & loopCount - 1 & "]"
                 PrintLine(htmlFile, strTemp & " = new Array(9)")
                 PrintLine(htmlFile, strTemp & "[0]= '" & Replace(.ListItems.ControlDefault(loopCount).Text, "'", "\'") & "'")
-                PrintLine(htmlFile, strTemp & "[1]= '" & Replace(.ListItems.ControlDefault(loopCount).SubItems(5), "'", "\'") & "'")
+                PrintLine(htmlFile, strTemp & "[1]= '" & Replace(.ListItems.ControlDefault(loopCount).SubItems(1), "'", "\'") & "'")
                 PrintLine(htmlFile, strTemp & "[2]= '" & Replace(Trim(.ListItems.ControlDefault(loopCount).SubItems(4)), "'", "\'") & "'")
-                PrintLine(htmlFile, strTemp & "[3]= '" & Replace(.ListItems.ControlDefault(loopCount).SubItems(1), "'", "\'") & "'")
+                PrintLine(htmlFile, strTemp & "[3]= '" & Replace(.ListItems.ControlDefault(loopCount).SubItems(5), "'", "\'") & "'")
                 ' Boolean variables have no range or list data, so elements 4 to 6 are empty and 7
                 ' is 0.
                 If (.ListItems.Item(loopCount).SubItems(1) = "Boolean") Then
@@ -716,9 +716,6 @@ doesNotExist:
                 Dim specLoop As Short = 0
                 For arrayLoop = 1 To numContractions
                     PrintLine(htmlFile, strTemp & "[2][" & arrayLoop - 1 & "] = new Array(3)")
-                    If (arrayLoop > 1) Then
-                        specData(specLoop) = Microsoft.VisualBasic.Right(specData(specLoop), specData(specLoop).Length - 2)
-                    End If
                     PrintLine(htmlFile, strTemp & "[2][" & arrayLoop - 1 & "][0] = '" & Replace(specData(specLoop), "'", "\'") & "'")
                     specLoop = specLoop + 1
                     ' A "!=" conclusion is marked here so its value can be written with a changed

@@ -6,10 +6,25 @@ Imports FreeShell
 Module Session
     Public Function NewKnowledgeBase() As frmMain
         Dim main As frmMain = frmMain.DefInstance
-        If Not main.Visible Then main.Show()
+        If Not main.Visible Then
+            main.Show()
+            AddHandler AppDomain.CurrentDomain.ProcessExit, AddressOf DisposeForms
+        End If
         Answer(Sub() main.mnuFileNew_Click(main.mnuFileNew, EventArgs.Empty), Reply(DialogResult.No))
         Return main
     End Function
+
+    ''' <summary>
+    ''' Disposes the forms while Windows Forms still runs: a form left to its finalizer at exit
+    ''' fails under Mono, and the runner with it.
+    ''' </summary>
+    Private Sub DisposeForms(ByVal sender As Object, ByVal e As EventArgs)
+        For Each form As Form In {frmAddVariable.DefInstance, frmRuleCreator.DefInstance, frmAbout.DefInstance, frmMain.DefInstance}
+            form.Dispose()
+        Next
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+    End Sub
 
     ''' <summary>Clicks a toolbar button (from 1) the way the toolbar raises a user's click.</summary>
     Public Sub ClickToolbarButton(ByVal main As frmMain, ByVal index As Integer)
