@@ -114,6 +114,9 @@ Friend Class frmAddVariable
             ' A numeric range was selected where a valid maximum value wasn't entered
             MsgBox("You must enter a valid maximum value for the range.")
             txtSpecify2.Focus()
+        ElseIf cboType.SelectedIndex = 2 And lstStaticList.Items.Count = 0 Then
+            ' There were no items in the list box
+            MsgBox("Static List cannot be empty.  Please add elements to the list.", , "Empty List")
         Else
             ' Everything required for a proper entry was entered
             ' Add the data to the listview
@@ -154,9 +157,6 @@ Friend Class frmAddVariable
                                     varType = varType & VB.Compatibility.VB6.GetItemString(lstStaticList, i) & " # "
                                 Next i
                             End If
-                        Else
-                            ' There were no items in the list box
-                            MsgBox("Static List cannot be empty.  Please add elements to the list.", , "Empty List")
                         End If
                         ' Column 3 holds the element count and is written only for Static List.
                         .SubItems(3) = lstStaticList.Items.Count

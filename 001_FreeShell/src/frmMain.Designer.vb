@@ -347,7 +347,7 @@ Partial Class frmMain
         Me.lvwVariables.Name = "lvwVariables"
         Me.lvwVariables.OcxState = CType(resources.GetObject("lvwVariables.OcxState"), System.Windows.Forms.AxHost.State)
         Me.lvwVariables.ColumnHeaders.Add(, , "Name", 100)
-        Me.lvwVariables.ColumnHeaders.Add(, , "Type", 90)
+        Me.lvwVariables.ColumnHeaders.Add(, , "Type", 130)
         Me.lvwVariables.Size = New System.Drawing.Size(202, 258)
         Me.lvwVariables.TabIndex = 0
         '

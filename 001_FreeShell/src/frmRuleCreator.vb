@@ -474,6 +474,11 @@ nextj:
 		shoThenRangeLow = 0
 		shoThenRangeHigh = 0
 		
+		' SelectedIndex is -1 when no variable is selected.
+		If Me.cbThenVariable.SelectedIndex < 0 Then
+			Exit Sub
+		End If
+		
 		vTemp = frmMain.DefInstance.lvwVariables.ListItems.Item(Me.cbThenVariable.SelectedIndex + 1).SubItems(1)
 		Select Case vTemp
 			Case "Boolean"

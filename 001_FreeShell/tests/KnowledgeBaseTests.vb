@@ -114,6 +114,7 @@ Public Class VariableTests
     <InlineData("Asked", "Boolean", "", "A", "", "", "An askable variable must have a question.")>
     <InlineData("Low", "Numeric Range", "Q?", "I", "x", "10", "You must enter a valid minimum value for the range.")>
     <InlineData("High", "Numeric Range", "Q?", "I", "1", "", "You must enter a valid maximum value for the range.")>
+    <InlineData("Empty", "Static List", "Q?", "I", "", "", "Static List cannot be empty.  Please add elements to the list.")>
     Public Sub EachCheckShowsItsMessageAndKeepsTheDialogOpen(name As String, type As String, question As String, role As String,
                                                            low As String, high As String, message As String)
         Dim main = NewKnowledgeBase()
@@ -175,11 +176,22 @@ Public Class VariableTests
     <Fact>
     Public Sub RemoveTakesTheVariableFromTheListAndBothBoxes()
         Dim main = SampleKnowledgeBase()
-        main.lvwVariables.ListItems.Item(2).Selected = True
+        Dim selected As String = Nothing
+        Answer(Sub() main.btnAdd.PerformClick(),
+               Sub(form)
+                   selected = DirectCast(form, frmRuleCreator).cbThenVariable.Text
+                   DirectCast(form, frmRuleCreator).btnCancel.PerformClick()
+               End Sub)
+        Assert.Equal("Sunny", selected)
+        main.lvwVariables.ListItems.Item(1).Selected = True
         main.btnRemoveVariable.PerformClick()
-        Assert.Equal({"Sunny", "Score", "Sky"}, Names(main.lvwVariables))
-        Assert.Equal({"Sunny", "Score", "Sky"}, Items(frmRuleCreator.DefInstance.cbIfVariable))
-        Assert.Equal({"Sunny", "Score", "Sky"}, Items(frmRuleCreator.DefInstance.cbThenVariable))
+        Assert.Equal({"Temp", "Score", "Sky"}, Names(main.lvwVariables))
+        Answer(Sub() main.btnAdd.PerformClick(),
+               Sub(form)
+                   Assert.Equal({"Temp", "Score", "Sky"}, Items(DirectCast(form, frmRuleCreator).cbIfVariable))
+                   Assert.Equal({"Temp", "Score", "Sky"}, Items(DirectCast(form, frmRuleCreator).cbThenVariable))
+                   DirectCast(form, frmRuleCreator).btnCancel.PerformClick()
+               End Sub)
     End Sub
 
     <Fact>
