@@ -270,8 +270,9 @@ Friend Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Everything is drawn on a single page. Each rule takes four 20-unit lines: blank, number, IF
-    ''' and THEN. With the title at y = 50, rule 1 occupies y = 70 to 130.
+    ''' Everything is drawn on a single page. Each rule takes a blank 20-unit line, one for its
+    ''' number, then one for each line of its IF text and of its THEN text. With the title at
+    ''' y = 50, a rule 1 of one condition and one conclusion occupies y = 70 to 130.
     ''' </summary>
     Private Sub PrintRules(ByVal sender As Object, ByVal ev As System.Drawing.Printing.PrintPageEventArgs)
         Dim i As Short = 1
@@ -289,9 +290,9 @@ Friend Class frmMain
                 ev.Graphics.DrawString(i, New System.Drawing.Font("Arial", 12.0!, Drawing.FontStyle.Regular), System.Drawing.Brushes.Black, locX, locY)
                 locY = locY + lineHeight
                 ev.Graphics.DrawString("IF " & .ListItems.Item(i).SubItems(1), New System.Drawing.Font("Arial", 12.0!, Drawing.FontStyle.Regular), System.Drawing.Brushes.Black, locX, locY)
-                locY = locY + lineHeight
+                locY = locY + lineHeight * (UBound(Split(.ListItems.Item(i).SubItems(1), vbCrLf)) + 1)
                 ev.Graphics.DrawString("THEN" & vbTab & .ListItems.Item(i).SubItems(2), New System.Drawing.Font("Arial", 12.0!, Drawing.FontStyle.Regular), System.Drawing.Brushes.Black, locX, locY)
-                locY = locY + lineHeight
+                locY = locY + lineHeight * (UBound(Split(.ListItems.Item(i).SubItems(2), vbCrLf)) + 1)
             Next
         End With
         ev.HasMorePages = False

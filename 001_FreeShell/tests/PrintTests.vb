@@ -6,8 +6,9 @@ Public Class PrintTests
     Public Sub ToolbarPrintPutsEachRuleOnThePage()
         Dim main = NewKnowledgeBase()
         AddVariable(main, "Sunny", "Boolean", "Is it sunny?", Function(d) d.chkInitialData)
+        AddVariable(main, "Temp", "Numeric Range", "What is the temperature?", Function(d) d.chkAskable)
         AddVariable(main, "Sky", "Static List", "", Function(d) d.chkGoal, "Blue", "Grey")
-        AddRule(main, False, {"Sunny = TRUE"}, {"Sky = Blue CF(800)"})
+        AddRule(main, False, {"Sunny = TRUE", "Temp > 20"}, {"Sky = Blue CF(800)", "Sky = Grey CF(300)"})
         AddRule(main, False, {"Sunny = FALSE"}, {"Sky = Grey CF(600)"})
         Dim folder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         IO.Directory.CreateDirectory(folder)
@@ -25,7 +26,8 @@ Public Class PrintTests
             Threading.Thread.Sleep(500)
         Next
         Dim lines = text.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(line) line.Trim()).ToList()
-        Assert.Equal({"New Knowledge Base", "1", "IF Sunny = TRUE", "THEN Sky = Blue CF(800)", "2", "IF Sunny = FALSE", "THEN Sky = Grey CF(600)"},
-                     lines.Take(7).Select(Function(line) String.Join(" ", line.Split({" "c}, StringSplitOptions.RemoveEmptyEntries))))
+        Assert.Equal({"New Knowledge Base", "1", "IF Sunny = TRUE", "AND Temp > 20", "THEN Sky = Blue CF(800)", "Sky = Grey CF(300)",
+                      "2", "IF Sunny = FALSE", "THEN Sky = Grey CF(600)"},
+                     lines.Take(9).Select(Function(line) String.Join(" ", line.Split({" "c}, StringSplitOptions.RemoveEmptyEntries))))
     End Sub
 End Class
