@@ -730,7 +730,7 @@ doesNotExist:
                     specData(specLoop) = Microsoft.VisualBasic.Right(specData(specLoop), specData(specLoop).Length - 3)
                     Dim sent As String = specData(specLoop)
                     If (notEqual) Then
-                        If (specData(specLoop).Chars(1) = "-") Then
+                        If (specData(specLoop).Chars(0) = "-") Then
                             sent = Microsoft.VisualBasic.Right(sent, sent.Length - 1)
                         Else
                             sent = "-" + sent

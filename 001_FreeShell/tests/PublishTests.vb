@@ -56,6 +56,20 @@ Public Class PublishTests
         Assert.Equal("</BODY></HTML>", lines.Last())
     End Sub
 
+    ''' <summary>A "!=" conclusion, which Open reads but the rule editor never writes, is published with its CF's sign changed.</summary>
+    <Fact>
+    Public Sub NotEqualConclusionsArePublishedWithTheirCFsSignChanged()
+        Dim main = NewKnowledgeBase()
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".fsl")
+        IO.File.WriteAllText(path, String.Join(vbCrLf, "VARS:", "", "Raining, BOOLEAN, INITIAL ""Is it raining?""", "",
+                                               "Sky, STATIC_LIST, 2, GOAL """"", "Blue", "Grey", "", "RULES:", "",
+                                               "IF Raining = TRUE THEN Sky != Grey CF(-200)", "IF Raining = FALSE THEN Sky != Blue CF(5)", ""))
+        Answer(Sub() main.mnuFileOpen.PerformClick(), ChooseFile(path))
+        Dim lines = IO.File.ReadAllLines(Publish(main, Nothing))
+        Assert.Contains("gRuleArray[0][2][0][2] = '200'", lines)
+        Assert.Contains("gRuleArray[1][2][0][2] = '-5'", lines)
+    End Sub
+
     ''' <summary>
     ''' Runs the published page in headless Chromium: a script added to a copy of it answers each
     ''' question the page asks, and the page's DOM is read when it is done.
