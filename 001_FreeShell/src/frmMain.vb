@@ -130,8 +130,9 @@ Friend Class frmMain
         Dim setTokens(3) As String
 
         ' The variable section runs until the "RULES:" line, and blank lines between variables are
-        ' skipped. If "RULES:" is missing, this loop never ends.
-        While (strTemp <> "RULES:")
+        ' skipped. If "RULES:" is missing, the loop ends at the end of the file, where ReadLine
+        ' returns Nothing.
+        While (strTemp <> "RULES:" And Not strTemp Is Nothing)
             If (strTemp <> "") Then
                 ' get variable name
                 varTokens = strTemp.Split(",")
@@ -316,6 +317,7 @@ Friend Class frmMain
                 FileOpen(fileCode, mdlFSmodule.strProjectFilename, OpenMode.Output)
             Catch ex As Exception
                 MessageBox.Show(ex.ToString)
+                Exit Sub
             End Try
 
             ' save variables
@@ -638,7 +640,7 @@ doesNotExist:
                         specData(0) = Replace(specData(0), "S ", "")
                         Dim specLoop As Short
                         For specLoop = 1 To .ListItems.ControlDefault(loopCount).SubItems(3)
-                            PrintLine(htmlFile, strTemp & "[5][" & specLoop - 1 & "] = '" & specData(specLoop - 1) & "'")
+                            PrintLine(htmlFile, strTemp & "[5][" & specLoop - 1 & "] = '" & Replace(specData(specLoop - 1), "'", "\'") & "'")
                         Next
                         ' print the specData[6]
                         PrintLine(htmlFile, strTemp & "[7]= new Array(" & .ListItems.ControlDefault(loopCount).SubItems(3) & ")")
@@ -688,10 +690,10 @@ doesNotExist:
                     ' Cutting five characters removes CR, LF and "AND" from a value such as
                     ' red<CR><LF>AND. Cutting four removes CR, LF and "OR". The rule type is
                     ' whichever connector was seen last; a single-condition rule stays SIMPLE.
-                    If (Microsoft.VisualBasic.Right(ruleParts(n), 3) = "AND") Then
+                    If (Microsoft.VisualBasic.Right(ruleParts(n), 5) = vbCrLf & "AND") Then
                         ruleParts(n) = Microsoft.VisualBasic.Left(ruleParts(n), ruleParts(n).Length - 5)
                         ruleType = "AND"
-                    ElseIf (Microsoft.VisualBasic.Right(ruleParts(n), 2) = "OR") Then
+                    ElseIf (Microsoft.VisualBasic.Right(ruleParts(n), 4) = vbCrLf & "OR") Then
                         ruleParts(n) = Microsoft.VisualBasic.Left(ruleParts(n), ruleParts(n).Length - 4)
                         ruleType = "OR"
                     End If

@@ -313,4 +313,24 @@ Public Class FileTests
         Assert.Equal(rules, Enumerable.Range(0, 3).Select(Function(column) Rows(main.lvwRule, column)).ToArray())
         Assert.Equal({"Sunny", "Temp", "Score", "Sky"}, Items(frmRuleCreator.DefInstance.cbThenVariable))
     End Sub
+
+    <Fact>
+    Public Sub SaveThatCannotOpenItsFileShowsTheErrorAndStops()
+        Dim main = SampleKnowledgeBase()
+        Dim folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString()))
+        Answer(Sub() ClickToolbarButton(main, 3), ChooseFile(IO.Path.Combine(folder.FullName, "kb.fsl")))
+        folder.Delete(True)
+        Answer(Sub() ClickToolbarButton(main, 3), Reply(DialogResult.OK))
+        Assert.StartsWith("System.IO.DirectoryNotFoundException", Messages.Single())
+    End Sub
+
+    <Fact>
+    Public Sub OpenOfAFileWithoutRulesLoadsItsVariables()
+        Dim main = NewKnowledgeBase()
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".fsl")
+        IO.File.WriteAllText(path, "VARS:" & vbCrLf & vbCrLf & "Sunny, BOOLEAN, INITIAL ""Is it sunny?""" & vbCrLf)
+        Answer(Sub() ClickToolbarButton(main, 2), ChooseFile(path))
+        Assert.Equal({"Sunny"}, Names(main.lvwVariables))
+        Assert.Equal(0, main.lvwRule.ListItems.Count)
+    End Sub
 End Class
