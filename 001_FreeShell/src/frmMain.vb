@@ -21,7 +21,7 @@ Friend Class frmMain
     ''' <summary>
     ''' True while there are changes since the last New or Save As. New asks before discarding them.
     ''' </summary>
-    Dim saveCan As Boolean
+    Dim unsavedChanges As Boolean
     Public Shared Property DefInstance() As frmMain
         Get
             ' A new form is built when none exists or the last one was disposed, so the property
@@ -67,9 +67,8 @@ Friend Class frmMain
     Public Sub mnuFileNew_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles mnuFileNew.Click
 
         ' Cancel leaves the current knowledge base untouched.
-        If (saveCan = True) Then
-            Dim response As New DialogResult()
-            response = MessageBox.Show("Would you like to save the current expert System?", "Save", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+        If (unsavedChanges = True) Then
+            Dim response As DialogResult = MessageBox.Show("Would you like to save the current expert System?", "Save", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
             If response = Windows.Forms.DialogResult.Yes Then
                 mnuFileSave.PerformClick()
             ElseIf response = Windows.Forms.DialogResult.Cancel Then
@@ -85,7 +84,7 @@ Friend Class frmMain
         ' This name is the marker that sends Save to Save As.
         mdlFSmodule.strProjectFilename = "New Knowledge Base"
         Me.Text = "::: FreeShell ::: " + mdlFSmodule.strProjectFilename + " :::"
-        saveCan = False
+        unsavedChanges = False
     End Sub
 
     Public Sub mnuFileOpen_Popup(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles mnuFileOpen.Popup
@@ -139,10 +138,10 @@ Friend Class frmMain
                 With frmAddVariable.DefInstance
                     .txtName.Text = varTokens(0)
                     ' get variable type
-                    Dim [cType] As String = varTokens(1).ToString
+                    Dim vType As String = varTokens(1)
                     ' The type token keeps the space that followed the comma, so every comparison
                     ' includes it. Both " BOOLEAN" and " Boolean" load as Boolean.
-                    If ([cType] = " STATIC_LIST") Then
+                    If (vType = " STATIC_LIST") Then
                         .lstStaticList.Items.Clear()
                         ' get comboBox type
                         .cboType.Text = "Static List"
@@ -157,13 +156,13 @@ Friend Class frmMain
                         ' Splitting on the double quote separates the question type from the
                         ' question. For example, ` INITIAL "Size?"` gives " INITIAL " and "Size?".
                         qTokens = varTokens(3).Split(Chr(34))
-                    ElseIf ([cType] = " BOOLEAN") Then
+                    ElseIf (vType = " BOOLEAN") Then
                         .cboType.Text = "Boolean"
                         qTokens = varTokens(2).Split(Chr(34))
-                    ElseIf ([cType] = " Boolean") Then
+                    ElseIf (vType = " Boolean") Then
                         .cboType.Text = "Boolean"
                         qTokens = varTokens(2).Split(Chr(34))
-                    ElseIf ([cType] = " NUMERIC") Then
+                    ElseIf (vType = " NUMERIC") Then
                         .cboType.Text = "Numeric Range"
                         If (varTokens(2) = " DEFAULT") Then
                             .optDefault.Checked = True
@@ -211,7 +210,7 @@ Friend Class frmMain
 
         Dim ruleTokens(1) As String
         Dim counts As Integer = 0
-        Dim testList As mscomctl.ListItem
+        Dim ruleItem As mscomctl.ListItem
 
         ' Peek returns -1 only at end of stream, so every remaining line is read as a rule. Rules
         ' are labelled "Rule 1", "Rule 2" and so on in file order.
@@ -232,10 +231,10 @@ Friend Class frmMain
                 ruleTokens(1) = ruleTokens(1).Replace(", ", vbCrLf)
                 ruleTokens(1) = ruleTokens(1).Replace(") ", ")" & vbCrLf)
 
-                testList = DefInstance.lvwRule.ListItems.Add()
-                testList.SubItems(1) = ruleTokens(0)
-                testList.SubItems(2) = ruleTokens(1)
-                testList.Text = "Rule " + (counts + 1).ToString
+                ruleItem = DefInstance.lvwRule.ListItems.Add()
+                ruleItem.SubItems(1) = ruleTokens(0)
+                ruleItem.SubItems(2) = ruleTokens(1)
+                ruleItem.Text = "Rule " + (counts + 1).ToString
                 counts = counts + 1
             End If
         End While
@@ -248,10 +247,9 @@ Friend Class frmMain
         publishBackColorString = ""
 
         dataIn.Close()
-        Dim noItem As Axmscomctl.ListViewEvents_ItemClickEvent
         ' Passing Nothing makes the item-click handler clear and hide the values panel, then
         ' return before touching the buttons.
-        lvwVariables_ItemClick(eventSender, noItem)
+        lvwVariables_ItemClick(eventSender, Nothing)
 
     End Sub
 
@@ -458,7 +456,7 @@ Friend Class frmMain
                 FileOpen(fileCode, fileName, OpenMode.Output)
                 FileClose(fileCode)
                 Me.Text = "::: FreeShell ::: " + mdlFSmodule.strProjectFilename + " :::"
-                saveCan = False
+                unsavedChanges = False
                 Call mnuFileSave_Click(mnuFileSave, New System.EventArgs())
             End If
         End With
@@ -466,7 +464,7 @@ Friend Class frmMain
         Exit Sub
 
 doesNotExist:
-        saveCan = True
+        unsavedChanges = True
 
     End Sub
 
@@ -552,8 +550,6 @@ doesNotExist:
 
         ' begin actual publishing 
         Dim htmlFile As Short
-        Dim Q As Boolean = False
-        Dim rtype As String = Nothing
         Dim strTemp As String = Nothing
         htmlFile = FreeFile()
 
@@ -663,16 +659,16 @@ doesNotExist:
             For loopCount = 1 To .ListItems.Count
                 strTemp = "gRuleArray[" & loopCount - 1 & "]"
                 PrintLine(htmlFile, strTemp & " = new Array(5)")
-                ' find the number of AND and OR operators
-                Dim numContractions As Short = 1
+                ' find the number of conditions
+                Dim numClauses As Short = 1
                 ' Each CRLF between condition lines adds one condition, so the count is the number
                 ' of CR characters (code 13) plus one. Two line breaks mean three conditions.
                 For it = 1 To .ListItems.ControlDefault(loopCount).SubItems(1).Length
                     If (Asc(.ListItems.ControlDefault(loopCount).SubItems(1).Chars(it - 1)) = 13) Then
-                        numContractions = numContractions + 1
+                        numClauses = numClauses + 1
                     End If
                 Next
-                PrintLine(htmlFile, strTemp & "[0] = new Array(" & numContractions & ")")
+                PrintLine(htmlFile, strTemp & "[0] = new Array(" & numClauses & ")")
                 ' write out each element
                 Dim ruleType As String = "SIMPLE"
                 ' Conditions are split on single spaces, so each condition must be exactly three
@@ -681,7 +677,7 @@ doesNotExist:
                 ' splits into color, =, red<CR><LF>AND, size, =, big.
                 Dim ruleParts() As String = Split(.ListItems.ControlDefault(loopCount).SubItems(1), " ")
                 Dim n As Short = 0
-                For it = 1 To numContractions
+                For it = 1 To numClauses
                     PrintLine(htmlFile, strTemp & "[0][" & it - 1 & "] = new Array(3)")
                     PrintLine(htmlFile, strTemp & "[0][" & it - 1 & "][0] = '" & Replace(ruleParts(n), "'", "\'") & "'")
                     n = n + 1 'operator
@@ -704,20 +700,20 @@ doesNotExist:
 
                 ' Conclusion strings
                 ' find the number of newlines
-                numContractions = 1
+                numClauses = 1
                 For it = 1 To .ListItems.ControlDefault(loopCount).SubItems(2).Length
                     If (Asc(.ListItems.ControlDefault(loopCount).SubItems(2).Chars(it - 1)) = 13) Then
-                        numContractions = numContractions + 1
+                        numClauses = numClauses + 1
                     End If
                 Next
-                PrintLine(htmlFile, strTemp & "[2] = new Array(" & numContractions & ")")
+                PrintLine(htmlFile, strTemp & "[2] = new Array(" & numClauses & ")")
 
                 ' print out the conclusions
                 Dim conclusionString As String = Replace(.ListItems.ControlDefault(loopCount).SubItems(2), vbCrLf, " ")
                 Dim specData() As String = Split(conclusionString, " ")
                 Dim arrayLoop As Short
                 Dim specLoop As Short = 0
-                For arrayLoop = 1 To numContractions
+                For arrayLoop = 1 To numClauses
                     PrintLine(htmlFile, strTemp & "[2][" & arrayLoop - 1 & "] = new Array(3)")
                     PrintLine(htmlFile, strTemp & "[2][" & arrayLoop - 1 & "][0] = '" & Replace(specData(specLoop), "'", "\'") & "'")
                     specLoop = specLoop + 1
@@ -763,13 +759,10 @@ doesNotExist:
         End While
 
         Try
-            ' FileClose takes an array of file numbers. Closing errors are swallowed so the page
-            ' still opens; if the first close fails, the second is skipped.
-            Dim close(0) As Integer
-            close(0) = commonElements
-            FileClose(close)
-            close(0) = htmlFile
-            FileClose(close)
+            ' Closing errors are swallowed so the page still opens; if the first close fails, the
+            ' second is skipped.
+            FileClose(commonElements)
+            FileClose(htmlFile)
         Catch ex As Exception
 
         End Try
@@ -784,7 +777,7 @@ doesNotExist:
         ' New variables start as initial data.
         frmAddVariable.DefInstance.chkInitialData.Checked = True
         frmAddVariable.DefInstance.ShowDialog()
-        saveCan = True
+        unsavedChanges = True
     End Sub
 
     Private Sub btnEditVariable_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles btnEditVariable.Click
@@ -849,7 +842,7 @@ doesNotExist:
                 End If
             End If
         End With
-        saveCan = True
+        unsavedChanges = True
     End Sub
 
     Private Sub btnRemoveVariable_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles btnRemoveVariable.Click
@@ -865,7 +858,7 @@ doesNotExist:
                     ' entry from each.
                     frmRuleCreator.DefInstance.cbIfVariable.Items.RemoveAt(currentIndex - 1)
                     frmRuleCreator.DefInstance.cbThenVariable.Items.RemoveAt(currentIndex - 1)
-                    saveCan = True
+                    unsavedChanges = True
                     .Focus()
                 End If
             End If
@@ -891,7 +884,7 @@ doesNotExist:
         ' step for removal by index.
         frmRuleCreator.DefInstance.cbIfVariable.Items.Clear()
         frmRuleCreator.DefInstance.cbThenVariable.Items.Clear()
-        Dim i As Object
+        Dim i As Short
         For i = 1 To lvwVariables.ListItems.Count
             frmRuleCreator.DefInstance.cbIfVariable.Items.Add(Trim(lvwVariables.ListItems.ControlDefault(i).Text))
             frmRuleCreator.DefInstance.cbThenVariable.Items.Add(Trim(lvwVariables.ListItems.ControlDefault(i).Text))
@@ -966,7 +959,7 @@ doesNotExist:
             frmRuleCreator.DefInstance.blnThisIsAnEditedRule = False
             frmRuleCreator.DefInstance.btnAddRule.Text = "&Add Rule"
             frmRuleCreator.DefInstance.ShowDialog()
-            saveCan = True
+            unsavedChanges = True
         Else : MsgBox("No variables have been created.  Please create variables before creating the rules.", vbOKOnly + vbCritical, "No Variables")
         End If
     End Sub
@@ -981,7 +974,7 @@ doesNotExist:
                     .ListItems.Remove(currentIndex)
                     .Focus()
                     NumberRules()
-                    saveCan = True
+                    unsavedChanges = True
                 End If
             End If
             .Focus()
@@ -1047,7 +1040,7 @@ doesNotExist:
                 frmRuleCreator.DefInstance.ShowDialog()
             End If
         End With
-        saveCan = True
+        unsavedChanges = True
     End Sub
 
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
