@@ -323,7 +323,7 @@ nextj:
 	''' VisibleChanged fires on hide as well as show. Each time, the value lists and ranges are
 	''' rebuilt from the variables in frmMain.
 	''' </summary>
-	Private Sub form_show(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
+	Private Sub frmRuleCreator_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
 		' Under Mono a dialog that ends by hiding leaves the main window disabled (it is enabled
 		' again only when a dialog closes), so hiding enables it.
 		If Not Visible Then frmMain.DefInstance.Enabled = True
@@ -333,25 +333,20 @@ nextj:
 	End Sub
 	
 	Private Sub frmRuleCreator_Closing(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-		' Assigning True to a Short gives -1, which converts back to True. Cancelling the close
-		' only hides the form, so DefInstance is not disposed.
-		Dim Cancel As Short = eventArgs.Cancel
-		
+		' Cancelling the close only hides the form, so DefInstance is not disposed.
 		Me.Hide()
-		Cancel = True
-		
-		eventArgs.Cancel = Cancel
+		eventArgs.Cancel = True
 	End Sub
 	
 	Private Sub radAnd_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radOr.CheckedChanged, radAnd.CheckedChanged
-		Dim i As Object
+		Dim i As Integer
 		' The loop starts at 1 because clause 0 carries no connector. Both radio buttons fire this
 		' handler, so it runs twice per switch, and the second pass finds nothing to change.
 		For i = 1 To lbIfClauses.Items.Count - 1
 			If radAnd.Checked = True Then
-				If Microsoft.VisualBasic.Left(CStr(lbIfClauses.Items.Item(CInt(i))), 3) = "OR " Then lbIfClauses.Items.Item(CInt(i)) = "AND " & Microsoft.VisualBasic.Right(CStr(lbIfClauses.Items.Item(CInt(i))), Len(lbIfClauses.Items.Item(CInt(i))) - 3)
+				If Microsoft.VisualBasic.Left(lbIfClauses.Items.Item(i), 3) = "OR " Then lbIfClauses.Items.Item(i) = "AND " & Microsoft.VisualBasic.Right(lbIfClauses.Items.Item(i), Len(lbIfClauses.Items.Item(i)) - 3)
 			Else
-				If Microsoft.VisualBasic.Left(CStr(lbIfClauses.Items.Item(CInt(i))), 4) = "AND " Then lbIfClauses.Items.Item(CInt(i)) = "OR " & Microsoft.VisualBasic.Right(CStr(lbIfClauses.Items.Item(CInt(i))), Len(lbIfClauses.Items.Item(CInt(i))) - 4)
+				If Microsoft.VisualBasic.Left(lbIfClauses.Items.Item(i), 4) = "AND " Then lbIfClauses.Items.Item(i) = "OR " & Microsoft.VisualBasic.Right(lbIfClauses.Items.Item(i), Len(lbIfClauses.Items.Item(i)) - 4)
 			End If
 		Next i
 	End Sub
@@ -456,7 +451,7 @@ nextj:
 		' Deleting the first clause promotes clause 1, so its "AND " (4 chars) or "OR " (3 chars)
 		' prefix is stripped. This depends on every connector matching the current radio button.
 		If lbIfClauses.SelectedIndex = 0 And lbIfClauses.Items.Count > 1 Then
-			If radAnd.Checked Then lbIfClauses.Items.Item(1) = Microsoft.VisualBasic.Right(CStr(lbIfClauses.Items.Item(1)), Len(lbIfClauses.Items.Item(1)) - 4) Else lbIfClauses.Items.Item(1) = Microsoft.VisualBasic.Right(CStr(lbIfClauses.Items.Item(1)), Len(lbIfClauses.Items.Item(1)) - 3)
+			If radAnd.Checked Then lbIfClauses.Items.Item(1) = Microsoft.VisualBasic.Right(lbIfClauses.Items.Item(1), Len(lbIfClauses.Items.Item(1)) - 4) Else lbIfClauses.Items.Item(1) = Microsoft.VisualBasic.Right(lbIfClauses.Items.Item(1), Len(lbIfClauses.Items.Item(1)) - 3)
 		End If
 		
 		lbIfClauses.Items.RemoveAt(Me.lbIfClauses.SelectedIndex)
