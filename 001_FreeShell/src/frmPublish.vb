@@ -8,7 +8,6 @@ Public Class frmPublish
 
     End Sub
 
-    Private RGB As String
     Private red As String
     Private green As String
     Private blue As String
@@ -52,8 +51,6 @@ Public Class frmPublish
             red = red.Substring(0, 2)
             green = green.Substring(0, 2)
             blue = blue.Substring(0, 2)
-
-            RGB = Hex((B << 16) + (G << 8) + R)
 
             ' Setting the text raises TextChanged, which parses it again and updates the swatch
             ' and the picker colour.
@@ -113,21 +110,16 @@ Public Class frmPublish
     Private Sub txtBackgroundColor_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBackgroundColor.TextChanged
 
         Dim red, green, blue As Integer
-        Dim RGB As System.Drawing.Color
-        RGB = New Color
         ' Only seven-character text is parsed; any other length leaves the swatch as it was.
         If txtBackgroundColor.Text.Length = 7 Then
             Try
                 red = Int32.Parse(txtBackgroundColor.Text.Substring(1, 2), Globalization.NumberStyles.HexNumber)
-                blue = Int32.Parse(txtBackgroundColor.Text.Substring(3, 2), Globalization.NumberStyles.HexNumber)
-                green = Int32.Parse(txtBackgroundColor.Text.Substring(5, 2), Globalization.NumberStyles.HexNumber)
+                green = Int32.Parse(txtBackgroundColor.Text.Substring(3, 2), Globalization.NumberStyles.HexNumber)
+                blue = Int32.Parse(txtBackgroundColor.Text.Substring(5, 2), Globalization.NumberStyles.HexNumber)
 
 
-                ' FromArgb takes the pairs in string order, so the second pair is green and the
-                ' third is blue: "#FF0010" gives (255, 0, 16).
-                RGB = Color.FromArgb(red, blue, green)
-
-                lblColorSwatch.BackColor = RGB
+                ' The pairs are red, green and blue: "#FF0010" gives (255, 0, 16).
+                lblColorSwatch.BackColor = Color.FromArgb(red, green, blue)
                 dlgColorPicker.Color = lblColorSwatch.BackColor
                 colorIsInvalid = False
             Catch ex As Exception
