@@ -14,9 +14,7 @@ Module mdlFSmodule
 	
 	Sub Main()
 		
-        Dim varVariables As New frmAddVariable
         Dim mainForm1 As New frmMain
-        Dim frmRuleCreator1 As New frmRuleCreator
 
         'Hide all the forms...
         frmAbout.DefInstance.Hide()
