@@ -120,7 +120,7 @@ Friend Class frmAddVariable
         Else
             ' Everything required for a proper entry was entered
             ' Add the data to the listview
-            Dim varType As String
+            Dim specData As String
             Dim itmX As mscomctl.ListItem
             ' The caption decides the mode: "Add Variable" appends a new variable, and any other
             ' caption edits the row selected in the main list.
@@ -138,23 +138,23 @@ Friend Class frmAddVariable
             With itmX
                 Select Case cboType.SelectedIndex
                     Case 0 ' Boolean
-                        varType = "B"
+                        specData = "B"
                     Case 1 ' Number Range
                         If optDefault.Checked Then
-                            varType = "N Default"
+                            specData = "N Default"
                         Else
                             ' Min 1 and max 10 give "N 1 # 10".
-                            varType = "N " & txtSpecify1.Text & " # " & txtSpecify2.Text
+                            specData = "N " & txtSpecify1.Text & " # " & txtSpecify2.Text
                         End If
                     Case 2 ' Static List
                         If lstStaticList.Items.Count > 0 Then
                             ' Elements "red" and "blue" give "S red # blue # ", with a trailing
                             ' separator.
-                            varType = "S " & VB.Compatibility.VB6.GetItemString(lstStaticList, 0) & " # "
+                            specData = "S " & VB.Compatibility.VB6.GetItemString(lstStaticList, 0) & " # "
                             If lstStaticList.Items.Count > 1 Then
                                 Dim i As Short
                                 For i = 1 To lstStaticList.Items.Count - 1
-                                    varType = varType & VB.Compatibility.VB6.GetItemString(lstStaticList, i) & " # "
+                                    specData = specData & VB.Compatibility.VB6.GetItemString(lstStaticList, i) & " # "
                                 Next i
                             End If
                         End If
@@ -163,7 +163,7 @@ Friend Class frmAddVariable
                 End Select
                 .Text = Trim(txtName.Text)
                 .SubItems(1) = cboType.Text
-                .SubItems(2) = varType
+                .SubItems(2) = specData
                 .SubItems(4) = txtQuestion.Text
                 ' Goal is tested first, then Initial Data, then Askable. Not Askable, or no role
                 ' at all, stores "N".
