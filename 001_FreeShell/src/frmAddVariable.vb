@@ -147,16 +147,14 @@ Friend Class frmAddVariable
                             specData = "N " & txtSpecify1.Text & " # " & txtSpecify2.Text
                         End If
                     Case 2 ' Static List
-                        If lstStaticList.Items.Count > 0 Then
-                            ' Elements "red" and "blue" give "S red # blue # ", with a trailing
-                            ' separator.
-                            specData = "S " & VB.Compatibility.VB6.GetItemString(lstStaticList, 0) & " # "
-                            If lstStaticList.Items.Count > 1 Then
-                                Dim i As Short
-                                For i = 1 To lstStaticList.Items.Count - 1
-                                    specData = specData & VB.Compatibility.VB6.GetItemString(lstStaticList, i) & " # "
-                                Next i
-                            End If
+                        ' Elements "red" and "blue" give "S red # blue # ", with a trailing
+                        ' separator.
+                        specData = "S " & VB.Compatibility.VB6.GetItemString(lstStaticList, 0) & " # "
+                        If lstStaticList.Items.Count > 1 Then
+                            Dim i As Short
+                            For i = 1 To lstStaticList.Items.Count - 1
+                                specData = specData & VB.Compatibility.VB6.GetItemString(lstStaticList, i) & " # "
+                            Next i
                         End If
                         ' Column 3 holds the element count and is written only for Static List.
                         .SubItems(3) = lstStaticList.Items.Count
